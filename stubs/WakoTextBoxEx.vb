@@ -1,0 +1,20 @@
+' Stand-in for the outside control WakoTextBoxEx.WakoTextBoxEx (not to be had here):
+' a TextBox whose back colour is OnBackColor while it has the focus and OutBackColor after.
+Namespace WakoTextBoxEx
+    Public Class WakoTextBoxEx
+        Inherits TextBox
+
+        Public Property OnBackColor As Color = Color.White
+        Public Property OutBackColor As Color = Color.White
+
+        Protected Overrides Sub OnEnter(ByVal e As System.EventArgs)
+            Me.BackColor = Me.OnBackColor
+            MyBase.OnEnter(e)
+        End Sub
+
+        Protected Overrides Sub OnLeave(ByVal e As System.EventArgs)
+            Me.BackColor = Me.OutBackColor
+            MyBase.OnLeave(e)
+        End Sub
+    End Class
+End Namespace
