@@ -74,9 +74,10 @@ Module TestUI
         NpgsqlConn.Close()
     End Sub
 
-    ' Searches and returns the 入力CD of each row
+    ' Searches and returns the 入力CD of each row, or the messages shown instead
     Public Function Search(ByVal frm As frmMain) As String
-        frm.cmdSearch.PerformClick()
+        Answering(Sub() frm.cmdSearch.PerformClick())
+        If Seen.Count > 0 Then Return String.Join(",", Seen)
         Return String.Join(",", frm.dgvData.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
     End Function
 
