@@ -30,6 +30,8 @@ Public Class frmMain
             If MessageBox.Show("同一名のファイルがあります。削除後に実施しますか？", "削除確認", _
                                MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 System.IO.File.Delete(strFile)
+            Else
+                Exit Sub
             End If
         End If
 
@@ -272,7 +274,7 @@ Public Class frmMain
             ii = Set_Grid()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
@@ -484,6 +486,7 @@ Public Class frmMain
                 Application.DoEvents()
 
             Loop
+            objcsv.Close()
 
         Catch ex As Exception
             rtn = 1

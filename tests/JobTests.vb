@@ -94,6 +94,14 @@ Public Class JobTests
                           "注射薬,B2,B2,生理食塩液,錠,1234.50,塩化ナトリウム,処方名記載", _
                           "外用薬,C3,C3,""軟膏,""""基剤"""""",錠,10.00,白色ワセリン,処方名一般記載"}, _
                          IO.File.ReadAllLines(strFile, Text.Encoding.GetEncoding("Shift_JIS")))
+
+            IO.File.WriteAllText(strFile, "OLD")
+            Answering(Sub() frm.cmdOut.PerformClick(), Sub(f)
+                f.Controls.OfType(Of ComboBox).First(Function(c) c.Text.EndsWith(".csv")).Text = strOffered
+                Press(f, "Save")
+            End Sub, Sub(f) Press(f, "No"))
+            Assert.Equal("同一名のファイルがあります。削除後に実施しますか？", Seen.Last())
+            Assert.Equal("OLD", IO.File.ReadAllText(strFile))
             IO.File.Delete(strFile)
 
             Assert.NotEqual(0, DGV2CSV(frm.dgvData, "/nonexistent/x.csv"))

@@ -75,6 +75,11 @@ Public Class StartTests
             Assert.Equal(1, Seen.Count)
             Assert.Equal("A1,B2,C3", Search(frm))
             Close_Main(frm)
+
+            SaveSetting(APP_NAME, "ORCA", "Password", "bad")
+            frm = Open_Main()
+            Assert.Contains("password authentication failed", Seen(1))
+            Close_Main(frm)
         End Sub)
         Assert.Equal("127.0.0.1", GetSetting(APP_NAME, "ORCA", "IPAddress"))
     End Sub
