@@ -308,7 +308,7 @@ Public Class frmMain
     Private Function Set_Data(ByVal strWSQL As String) As Integer
 
         Dim rtn, ii, ss As Integer
-        Dim dblKingaku As Decimal
+        Dim decKingaku As Decimal
         Dim strItem1 As String
 
         Try
@@ -361,8 +361,8 @@ Public Class frmMain
                             .Rows.Item(ss).Cells(3).Value = NpgsqlDataRdr("name").ToString.Trim
                             .Rows.Item(ss).Cells(4).Value = NpgsqlDataRdr("taniname").ToString.Trim
 
-                            dblKingaku = Decimal.Parse(NpgsqlDataRdr("ten").ToString)
-                            .Rows.Item(ss).Cells(5).Value = dblKingaku
+                            decKingaku = Decimal.Parse(NpgsqlDataRdr("ten").ToString)
+                            .Rows.Item(ss).Cells(5).Value = decKingaku
 
                             .Rows.Item(ss).Cells(6).Value = NpgsqlDataRdr("genericname").ToString.Trim
 
